@@ -1,0 +1,48 @@
+Imports System.IO
+Public Class ProfilesWindow
+    'A profile is a folder Profiles\<name>\ in the application data, holding HP2GUI.ini, Game.ini and User.ini.
+    Dim ProfilesPath As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\"
+
+    Private Sub ProfilesWindow_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ListProfiles()
+    End Sub
+
+    Private Sub ListProfiles()
+        ProfilesList.Items.Clear()
+        If Directory.Exists(ProfilesPath) Then
+            For Each profile As String In Directory.GetDirectories(ProfilesPath)
+                ProfilesList.Items.Add(Path.GetFileName(profile))
+            Next
+        End If
+        MainWindow.EasyProfilesLoad()
+    End Sub
+
+    Private Sub SaveProfileButton_Click(sender As Object, e As EventArgs) Handles SaveProfileButton.Click
+        If Not ProfileName.Text = "" Then
+            Try
+                Directory.CreateDirectory(ProfilesPath & ProfileName.Text)
+                FileCopy(MainWindow.HP2GUIPath, ProfilesPath & ProfileName.Text & "\HP2GUI.ini")
+                FileCopy(MainWindow.SavePath & "Game.ini", ProfilesPath & ProfileName.Text & "\Game.ini")
+                FileCopy(MainWindow.SavePath & "User.ini", ProfilesPath & ProfileName.Text & "\User.ini")
+            Catch
+                MsgBox("Error while saving the profile, are the game's settings files there?", MsgBoxStyle.OkOnly, "Error!")
+            End Try
+            ListProfiles()
+        End If
+    End Sub
+
+    Private Sub LoadProfileButton_Click(sender As Object, e As EventArgs) Handles LoadProfileButton.Click
+        If ProfilesList.SelectedItem IsNot Nothing Then
+            MainWindow.EasyProfilesLoad()
+            MainWindow.EasyProfilesCombobox.Text = ProfilesList.SelectedItem
+            MainWindow.EasyProfilesTrigger()
+        End If
+    End Sub
+
+    Private Sub DeleteProfileButton_Click(sender As Object, e As EventArgs) Handles DeleteProfileButton.Click
+        If ProfilesList.SelectedItem IsNot Nothing Then
+            Directory.Delete(ProfilesPath & ProfilesList.SelectedItem, True)
+            ListProfiles()
+        End If
+    End Sub
+End Class
