@@ -75,7 +75,7 @@ Public Class MainWindow
             Dim str As String
             For Each str In mapsList
                 If str.EndsWith(".unr") Then
-                    LevelSelect.Items.Add(str.Remove(0, GamePath.Length + 5))
+                    LevelSelect.Items.Add(Path.GetFileName(str))
                 End If
             Next
         Catch
@@ -301,7 +301,7 @@ Public Class MainWindow
     Private Sub PathSettingsButton_Click(sender As Object, e As EventArgs) Handles PathSettingsButton.Click
         PathSettings.ShowDialog()
         GamePath = ReadIni("General", "GamePath", "C:" & "\Program Files (x86)\EA Games\Harry Potter and the Chamber of Secrets\")
-        SavePath = ReadIniAny(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\HP2GUI\savepath.ini", "General", "SavePath", My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Harry Potter II\")
+        SavePath = ReadIni("General", "SavePath", My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Harry Potter II\")
     End Sub
     Private Sub SlotSelect_ValueChanged(sender As Object, e As EventArgs) Handles SlotSelect.ValueChanged
         If IsLoaded = True Then
