@@ -557,7 +557,7 @@ Public Class MainWindow
         If Not LoadGameCheckBox.Checked Then
             MsgBox("Please check the ""Load game"" checkbox :)", MsgBoxStyle.OkOnly, "Load game")
         Else
-            If Not ReadIni("General", "NoAskForOverwrite", False) Then
+            If Not CBool(ReadIni("General", "NoAskForOverwrite", False)) Then
                 If MsgBox("This will overwrite your current savegame, wish to continue?" & Microsoft.VisualBasic.vbNewLine & _
                           "This message can be turned off in the settings", MsgBoxStyle.YesNo, "Load game") = DialogResult.No Then
                     proceed = False
