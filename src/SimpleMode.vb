@@ -1,12 +1,13 @@
 Public Class SimpleMode
-    'Launches the game through the main window, from the button or the key set in Settings (General/KeyCode).
+    'Launches the game as the main window's Launch button does, from the button or the key set in Settings
+    '(General/KeyCode). The main window is hidden meanwhile, and PerformClick does nothing on a hidden button.
     Private Sub SimpleLaunchButton_Click(sender As Object, e As EventArgs) Handles SimpleLaunchButton.Click
-        MainWindow.LaunchGameButton.PerformClick()
+        MainWindow.LaunchGame()
     End Sub
 
     Private Sub SimpleMode_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = ReadIni("General", "KeyCode", 0) Then
-            MainWindow.LaunchGameButton.PerformClick()
+            MainWindow.LaunchGame()
         End If
     End Sub
 
