@@ -7,14 +7,13 @@ Public Class ProfilesWindow
         ListProfiles()
     End Sub
 
+    'Shows the profiles that the main window's easy-profiles list holds once it is reloaded.
     Private Sub ListProfiles()
-        ProfilesList.Items.Clear()
-        If Directory.Exists(ProfilesPath) Then
-            For Each profile As String In Directory.GetDirectories(ProfilesPath)
-                ProfilesList.Items.Add(Path.GetFileName(profile))
-            Next
-        End If
         MainWindow.EasyProfilesLoad()
+        ProfilesList.Items.Clear()
+        For Each profile As String In MainWindow.EasyProfilesCombobox.Items
+            ProfilesList.Items.Add(profile)
+        Next
     End Sub
 
     Private Sub SaveProfileButton_Click(sender As Object, e As EventArgs) Handles SaveProfileButton.Click
@@ -33,7 +32,6 @@ Public Class ProfilesWindow
 
     Private Sub LoadProfileButton_Click(sender As Object, e As EventArgs) Handles LoadProfileButton.Click
         If ProfilesList.SelectedItem IsNot Nothing Then
-            MainWindow.EasyProfilesLoad()
             MainWindow.EasyProfilesCombobox.Text = ProfilesList.SelectedItem
             MainWindow.EasyProfilesTrigger()
         End If
