@@ -119,6 +119,7 @@ Module Harness
 
     'The web stand-in serving the files given (path, content), reached as the proxy; Nothing leaves no server.
     Public Sub Website(ParamArray files() As String)
+        If Server IsNot Nothing Then Server.Kill() : Server = Nothing
         Dim port = 18000 + New Random().Next(1000)
         WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", port)
         If files Is Nothing Then Return
