@@ -289,9 +289,11 @@ Public Class MainWindow
     End Function 'checks for updates etc.
     Public Function IsProcessRunning(ByVal name As String) As Boolean
         For Each clsProcess As Process In Process.GetProcesses
-            If clsProcess.ProcessName.StartsWith(name) Then 'for every process
-                Return True 'if program found, panic
-            End If
+            Try
+                If clsProcess.ProcessName.StartsWith(name) Then 'for every process
+                    Return True 'if program found, panic
+                End If
+            Catch : End Try 'ended after it was listed, so it isn't the game
         Next
         Return False 'otherwise, dont worry
     End Function 'checks if a process is running

@@ -138,6 +138,16 @@ Public Class StandInTests
              End Sub)
     End Sub
 
+    <Fact> Public Sub IsProcessRunningSkipsProcessesThatEndWhileListed()
+        OnUi(Sub()
+                 Dim window = Arrange()
+                 Dim churn = Process.Start("sh", "-c ""for i in $(seq 100); do sleep 0.01 & sleep 0.01; done""")
+                 While Not churn.HasExited
+                     Assert.False(window.IsProcessRunning("Game"))
+                 End While
+             End Sub)
+    End Sub
+
     <Fact> Public Sub WindowLocationArmsTheMoveTimerWithTheSavedSeconds()
         OnUi(Sub()
                  Dim window = Arrange("WindowLocation=True|WindowLocationTime=3")
