@@ -1,9 +1,11 @@
 #!/usr/bin/env bash
-# Builds the program and the stand-ins, starts the web stand-in, then starts the launcher.
+# Builds the program and the stand-ins, has Mono trust the web stand-in's certificate, starts the web
+# stand-in, then starts the launcher.
 set -eu
 cd "$(dirname "$0")"
 bash stubs/build.sh
 dotnet build src/HP2GUI.vbproj
+cert-sync --user stubs/website.pem >/dev/null
 python3 stubs/website.py stubs/website 8080 &
 web=$!
 trap 'kill $web' EXIT

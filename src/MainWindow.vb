@@ -482,7 +482,7 @@ Public Class MainWindow
                         Else
                             MsgBox("Press OK to start the download" & vbNewLine & "HP2GUI might freeze for a few seconds", MsgBoxStyle.OkOnly, "Start download?")
                             'Downloading, this might freeze the application so just warn them
-                            My.Computer.Network.DownloadFile("http://selvelia.example/HarryPotter2/HP2GUI_" & OnlineVersion & ".exe", DownloadUpdateSaveDialog.FileName)
+                            My.Computer.Network.DownloadFile("https://selvelia.example/HarryPotter2/HP2GUI_" & OnlineVersion & ".exe", DownloadUpdateSaveDialog.FileName)
 
                             'Run and close
                             If MsgBox("It should be downloaded now" & vbNewLine & "Would you like to launch it?", MsgBoxStyle.YesNo, "Downloaded!") = DialogResult.Yes Then

@@ -78,7 +78,7 @@ Public Class PathSettings
                 Try
                     My.Computer.FileSystem.DeleteFile(MainWindow.GamePath & "system\DDRAW.dll")
                 Catch : End Try
-                My.Computer.Network.DownloadFile("http://fpspatch.example/HarryPotter2/fpspatch",
+                My.Computer.Network.DownloadFile("https://fpspatch.example/HarryPotter2/fpspatch",
                MainWindow.GamePath & "system\DDRAW.dll")
                 MsgBox("Patched!")
             Catch

@@ -127,7 +127,7 @@ Module Harness
             Directory.CreateDirectory(Path.GetDirectoryName(Root & "web/" & files(i)))
             File.WriteAllText(Root & "web/" & files(i), files(i + 1))
         Next
-        Server = Process.Start(New ProcessStartInfo("python3", """" & Stubs & "website.py"" """ & Root & "web"" " & port) With {.UseShellExecute = False})
+        Server = Process.Start(New ProcessStartInfo("python3", """" & Stubs & "website.py"" """ & Root & "web"" " & port) With {.UseShellExecute = False, .RedirectStandardError = True})
         Dim up = False
         WaitFor(Function()
                     Try
@@ -137,6 +137,13 @@ Module Harness
                     Return up
                 End Function)
     End Sub
+
+    'The requests that the web stand-in logged, read once it is ended.
+    Public Function WebLog() As String
+        Dim ended = Server : Server = Nothing
+        ended.Kill() : ended.WaitForExit()
+        Return ended.StandardError.ReadToEnd()
+    End Function
 
     Private Sub Cleanup()
         For Each running In Process.GetProcessesByName("Game")

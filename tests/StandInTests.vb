@@ -98,6 +98,9 @@ Public Class StandInTests
                  Raise(window.MadeByText, "OnClick", EventArgs.Empty)
                  Assert.Equal({"Update available!", "Choose location to download to...", "Start download?", "Downloaded!"}, Captions)
                  Assert.Equal("new launcher", File.ReadAllText(Root & "HP2GUI_2.0.exe"))
+                 Dim log = WebLog() 'a request for a path alone comes through the TLS tunnel, a plain one names the whole address
+                 Assert.Contains("CONNECT selvelia.example:443", log)
+                 Assert.Contains("""GET /HarryPotter2/HP2GUI_2.0.exe ", log)
              End Sub)
     End Sub
 
@@ -114,6 +117,9 @@ Public Class StandInTests
                  settings.FPSFixButton.PerformClick()
                  Assert.False(File.Exists(Game & "system/DDRAW.dll"))
                  Assert.Equal({"What do you want to do?", "HP2GUI", "What do you want to do?", "HP2GUI"}, Captions)
+                 Dim log = WebLog()
+                 Assert.Contains("CONNECT fpspatch.example:443", log)
+                 Assert.Contains("""GET /HarryPotter2/fpspatch ", log)
              End Sub)
     End Sub
 
