@@ -136,8 +136,9 @@ Public Class MainWindow
                 End Try
                 System.Threading.Thread.Sleep(200)
                 Process.Start(GamePath & "system\Game.exe", "-SAVESLOT=0") 'Starts game again
-                While My.Computer.FileSystem.FileExists(SavePath & "Game.ini") = False Or My.Computer.FileSystem.FileExists(SavePath & "User.ini") = False
-                    System.Threading.Thread.Sleep(100) 'Wait thingie
+                Dim waitUntil As Date = Now.AddSeconds(20)
+                While (My.Computer.FileSystem.FileExists(SavePath & "Game.ini") = False Or My.Computer.FileSystem.FileExists(SavePath & "User.ini") = False) And Now < waitUntil
+                    System.Threading.Thread.Sleep(100) 'Wait thingie, 20 seconds at most
                 End While
                 Try
                     Process.GetProcessesByName("Game")(0).Kill() 'Kills game again
@@ -145,7 +146,12 @@ Public Class MainWindow
                 End Try
                 System.Threading.Thread.Sleep(200)
                 Me.Show() 'Shows HP2GUI
-                MsgBox("Files generated!", MsgBoxStyle.OkOnly, "Files generated")
+                If My.Computer.FileSystem.FileExists(SavePath & "Game.ini") And My.Computer.FileSystem.FileExists(SavePath & "User.ini") Then
+                    MsgBox("Files generated!", MsgBoxStyle.OkOnly, "Files generated")
+                Else
+                    MsgBox("The game didn't make the files in time" & vbNewLine & _
+                           "Please check the save path in the settings", MsgBoxStyle.OkOnly, "Error!")
+                End If
                 IsLoaded = False : LoadStuff() 'Reload the informations in HP2GUI
             End If
         End If

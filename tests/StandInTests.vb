@@ -70,6 +70,15 @@ Public Class StandInTests
                  Assert.Equal("640", ReadIniAny(defaultSaves & "Game.ini", "WinDrv.WindowsClient", "WindowedViewportX", ""))
                  Assert.Equal("90", ReadIniAny(defaultSaves & "User.ini", "Engine.PlayerPawn", "DefaultFOV", ""))
                  Assert.Equal(90, window.FovTrackBar.Value)
+                 window.Close()
+                 window = Arrange() 'the game makes its files in its own folder, never in this one
+                 File.Delete(Saves & "Game.ini")
+                 Dim shown As New Threading.ManualResetEventSlim()
+                 Threading.Tasks.Task.Run(Sub() If Not shown.Wait(40000) Then File.WriteAllText(Saves & "Game.ini", "")) 'a wait with no end then fails instead of hanging
+                 Answer(DialogResult.Yes, DialogResult.OK)
+                 window.Show()
+                 shown.Set()
+                 Assert.Equal({"Missing files!", "Error!"}, Captions)
              End Sub)
     End Sub
 
