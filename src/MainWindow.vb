@@ -53,6 +53,7 @@ Public Class MainWindow
         Catch
             MsgBox("Didn't work, run as admin or contact selvelia", MsgBoxStyle.OkOnly, "Oh no")
             Me.Close()
+            Exit Function
         End Try
         MsgBox("Success!" & vbNewLine & _
                "You can delete the HP2GUI.ini in ""Harry Potter II"" folder if you want", MsgBoxStyle.OkOnly, "Done!")
@@ -87,6 +88,7 @@ Public Class MainWindow
                    "If problems persist, please let me know" & vbNewLine & _
                    "Also make sure the paths you entered are correct", MsgBoxStyle.OkOnly, "Error!")
             Me.Close()
+            Exit Sub
         End Try
 
         Dim stateAdd As Integer = 0
