@@ -102,9 +102,9 @@ Public Class MainWindow
             End If
             If stateAdd = 3 Or stateAdd = 4 Or stateAdd = 6 Or stateAdd = 9 Or stateAdd = 11 Or stateAdd = 14 Then
                 If stateAdd < 10 Then
-                    GameStateSelector.Items.Add("GSTATE0" & stateAdd.ToString & "0")
+                    GameStateSelector.Items.Add("GSTATE0" & stateAdd.ToString & "5")
                 Else
-                    GameStateSelector.Items.Add("GSTATE" & stateAdd.ToString & "0")
+                    GameStateSelector.Items.Add("GSTATE" & stateAdd.ToString & "5")
                 End If
             End If
             stateAdd = stateAdd + 1
