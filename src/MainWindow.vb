@@ -258,6 +258,7 @@ Public Class MainWindow
                 Dim rClient As WebClient = New WebClient
                 Dim reader As StreamReader = New StreamReader(rClient.OpenRead("http://selvelia.example/HarryPotter2/hp2guiversion"))
                 OnlineVersion = reader.ReadToEnd
+                reader.Close()
 
                 'This checks whether or not the online version is the same as the program version. 
                 If Not OnlineVersion = CurrentVersion Then
@@ -271,6 +272,7 @@ Public Class MainWindow
 
                     Dim reader2 As StreamReader = New StreamReader(rClient.OpenRead("http://selvelia.example/HarryPotter2/hp2guisecretmessage"))
                     SecMessage = reader2.ReadToEnd
+                    reader2.Close()
                     If SecMessage = "" Then
 
                     Else
@@ -281,6 +283,7 @@ Public Class MainWindow
                     End If
 
                 End If
+                rClient.Dispose()
 
 
             Catch
@@ -298,7 +301,7 @@ Public Class MainWindow
     Public Function IsProcessRunning(ByVal name As String) As Boolean
         For Each clsProcess As Process In Process.GetProcesses
             Try
-                If clsProcess.ProcessName.StartsWith(name) Then 'for every process
+                If clsProcess.ProcessName = name Then 'for every process
                     Return True 'if program found, panic
                 End If
             Catch : End Try 'ended after it was listed, so it isn't the game
@@ -617,6 +620,7 @@ Public Class MainWindow
                 EasyProfilesLoad()
             End If
         Catch
+            MsgBox("Error while loading the profile, are its files there?", MsgBoxStyle.OkOnly, "Error!")
         End Try
     End Function
     Private Sub EasyProfilesCombobox_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EasyProfilesCombobox.SelectionChangeCommitted
