@@ -194,7 +194,7 @@ Public Class MainWindow
     End Function
     Public Function LoadStuff()
         'Loads the stuff from HP2GUI.ini
-        GamePath = ReadIni("General", "GamePath", "C:" & "\Program Files (x86)\EA Games\Harry Potter and the Chamber of Secrets\")
+        GamePath = ReadIni("General", "GamePath", "C:\Program Files (x86)\EA Games\Harry Potter and the Chamber of Secrets\")
         SavePath = ReadIni("General", "SavePath", My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Harry Potter II\")
         VersionLabel.Text = "Version " + CurrentVersion
         LevelSelect.Text = ReadIni("LevelSelect", "CurrentLevel", "PrivetDr.unr")
@@ -313,7 +313,7 @@ Public Class MainWindow
     End Sub
     Private Sub PathSettingsButton_Click(sender As Object, e As EventArgs) Handles PathSettingsButton.Click
         PathSettings.ShowDialog()
-        GamePath = ReadIni("General", "GamePath", "C:" & "\Program Files (x86)\EA Games\Harry Potter and the Chamber of Secrets\")
+        GamePath = ReadIni("General", "GamePath", "C:\Program Files (x86)\EA Games\Harry Potter and the Chamber of Secrets\")
         SavePath = ReadIni("General", "SavePath", My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Harry Potter II\")
     End Sub
     Private Sub SlotSelect_ValueChanged(sender As Object, e As EventArgs) Handles SlotSelect.ValueChanged
